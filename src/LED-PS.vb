@@ -389,7 +389,8 @@ Public Class ClassParams
         fileName = mFilePath + "\" + kFileName
 
         ' kDefPortNo is passed as the fallback value when the key or file is absent.
-        mComPortNo = PrivateProfile.GetPrivateProfileInt(kSectionName, kPortNoName, kDefPortNo, fileName)
+        PrivateProfile.GetPrivateProfileString(kSectionName, kPortNoName, kDefPortNo, data, 256, fileName)
+        mComPortNo = data.ToString
 
     End Sub
 
