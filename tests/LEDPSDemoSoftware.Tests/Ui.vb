@@ -1,0 +1,117 @@
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' Runs the program's forms in the test process, as the program's UI thread does.
+Module Ui
+    ' The user data folder of the tests, so that Settings.ini starts empty.
+    Public ReadOnly DataHome As String = IO.Path.Combine(IO.Path.GetTempPath(), "ledps-tests-" & Process.GetCurrentProcess().Id)
+
+    ' Runs body on its own STA thread, closes the forms it left open and rethrows its failure.
+    Sub Run(ByVal body As Action)
+        Dim failure As Exception = Nothing
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", DataHome)
+        Dim thread As New Thread(
+            Sub()
+                Try
+                    ' Gives the thread its message queue, which a timer needs to start.
+                    Application.DoEvents()
+                    body()
+                Catch ex As Exception
+                    failure = ex
+                End Try
+                For Each form As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
+                    form.Close()
+                Next
+                gController.Disconnect()
+            End Sub)
+        thread.SetApartmentState(ApartmentState.STA)
+        thread.Start()
+        thread.Join()
+        If failure IsNot Nothing Then Throw New Exception(failure.ToString())
+    End Sub
+
+    ' The program's main window, shown as the program shows it at its start.
+    Function MainWindow() As FormMDIConnect
+        Dim main As FormMDIConnect = LEDPS_Demo_Software.My.MyProject.Forms.FormMDIConnect
+        main.Show()
+        Return main
+    End Function
+
+    ' Lets the forms handle their messages and timers for a while.
+    Sub Pump(ByVal milliseconds As Integer)
+        Dim until As Date = Now.AddMilliseconds(milliseconds)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop While Now < until
+    End Sub
+
+    ' Runs body; each message box or dialog that opens meanwhile is handed to handle, and closed
+    ' if handle leaves it open. Returns the texts of the message boxes and the titles of the dialogs.
+    Function Modal(ByVal body As Action, Optional ByVal handle As Action(Of Form) = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)
+                If dialog Is Nothing Then Return
+                timer.Stop()
+                Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                seen.Add(If(text Is Nothing, dialog.Text, CStr(text.GetValue(dialog))))
+                If handle IsNot Nothing Then handle(dialog)
+                Pump(100)
+                If dialog.Visible Then dialog.Close()
+                timer.Start()
+            End Sub
+        timer.Start()
+        Try
+            body()
+        Finally
+            timer.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    ' Raises a control's protected event method, as the user's action on it does.
+    Sub Raise(ByVal control As Control, ByVal method As String, ByVal e As EventArgs)
+        control.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {e})
+    End Sub
+End Module
+
+' A stand-in LED unit (stubs/LedUnit) that socat links to /dev/ttyUSBn for one test.
+Class Unit
+    Implements IDisposable
+    Private Shared ReadOnly StandIn As String = FindStandIn()
+    Public ReadOnly Port As String
+    Private ReadOnly socat As Process
+
+    ' args: DIP switches, LED type code, product, version and serial number. program: another
+    ' program to answer on the port in place of the stand-in.
+    Sub New(ByVal number As Integer, ByVal args As String, Optional ByVal program As String = Nothing)
+        Port = "/dev/ttyUSB" & number
+        If program Is Nothing Then program = "mono " & StandIn & " " & args
+        socat = Process.Start(New ProcessStartInfo("socat", "pty,rawer,link=" & Port & " EXEC:""" & program & """") With {.UseShellExecute = False})
+        Dim until As Date = Now.AddSeconds(10)
+        While Not IO.File.Exists(Port) AndAlso Now < until
+            Thread.Sleep(20)
+        End While
+    End Sub
+
+    Private Shared Function FindStandIn() As String
+        Dim dir As New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not IO.Directory.Exists(IO.Path.Combine(dir.FullName, "stubs"))
+            dir = dir.Parent
+        End While
+        Return IO.Path.Combine(dir.FullName, "stubs", "LedUnit", "bin", "Debug", "net48", "LedUnit.exe")
+    End Function
+
+    ' Stops the unit: from then on nothing answers on its port.
+    Sub Dispose() Implements IDisposable.Dispose
+        If Not socat.HasExited Then
+            Process.Start("kill", CStr(socat.Id)).WaitForExit()
+            socat.WaitForExit()
+        End If
+    End Sub
+End Class
