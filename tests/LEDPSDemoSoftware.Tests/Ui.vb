@@ -12,6 +12,7 @@ Module Ui
     Sub Run(ByVal body As Action)
         Dim failure As Exception = Nothing
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", DataHome)
+        If IO.Directory.Exists(DataHome) Then IO.Directory.Delete(DataHome, True)
         Dim thread As New Thread(
             Sub()
                 Try
@@ -37,6 +38,22 @@ Module Ui
         Dim main As FormMDIConnect = LEDPS_Demo_Software.My.MyProject.Forms.FormMDIConnect
         main.Show()
         Return main
+    End Function
+
+    ' Opens n connection windows, as Menu > Get Port Number... and Connect > n Port(s)... do.
+    Function ConnectionWindows(ByVal main As FormMDIConnect, ByVal n As Integer) As FormConnection()
+        Modal(Sub() main.GetPortNumberToolStripMenuItem.PerformClick())
+        Dim items() As ToolStripMenuItem = {main.Ports1ToolStripMenuItem, main.Ports2ToolStripMenuItem, main.Ports3ToolStripMenuItem}
+        items(n - 1).PerformClick()
+        Return main.MdiChildren.OfType(Of FormConnection)().OrderBy(Function(window) window.Text).ToArray()
+    End Function
+
+    ' Connects a connection window to port and presses OK; returns the unit window that opens.
+    Function OpenUnit(ByVal main As FormMDIConnect, ByVal window As FormConnection, ByVal port As String) As FormMain
+        window.ComboPortNo.SelectedItem = port
+        window.CheckConnect.Checked = True
+        window.ButtonOk.PerformClick()
+        Return main.MdiChildren.OfType(Of FormMain)().Single(Function(unitWindow) unitWindow.LabelCOM.Text = port)
     End Function
 
     ' Lets the forms handle their messages and timers for a while.
@@ -91,7 +108,7 @@ Class Unit
     ' program to answer on the port in place of the stand-in.
     Sub New(ByVal number As Integer, ByVal args As String, Optional ByVal program As String = Nothing)
         Port = "/dev/ttyUSB" & number
-        If program Is Nothing Then program = "mono " & StandIn & " " & args
+        If program Is Nothing Then program = ("mono " & StandIn & " " & args).Trim()
         socat = Process.Start(New ProcessStartInfo("socat", "pty,rawer,link=" & Port & " EXEC:""" & program & """") With {.UseShellExecute = False})
         Dim until As Date = Now.AddSeconds(10)
         While Not IO.File.Exists(Port) AndAlso Now < until
