@@ -13,11 +13,14 @@ Public Class MainWindowTests
                 AddHandler timer.Tick,
                     Sub()
                         timer.Stop()
-                        Dim main As FormMDIConnect = Application.OpenForms.OfType(Of FormMDIConnect)().Single()
-                        title = main.Text
-                        menus = String.Join(",", main.MenuStrip1.Items.Cast(Of ToolStripItem).Select(Function(item) item.Text))
-                        connectOn = main.ConnectToolStripMenuItem.Enabled
-                        main.ExitToolStripMenuItem.PerformClick()
+                        Dim main As FormMDIConnect = LEDPS_Demo_Software.My.MyProject.Forms.FormMDIConnect
+                        Try
+                            title = main.Text
+                            menus = String.Join(",", main.MenuStrip1.Items.Cast(Of ToolStripItem).Select(Function(item) item.Text))
+                            connectOn = main.ConnectToolStripMenuItem.Enabled
+                        Finally
+                            main.ExitToolStripMenuItem.PerformClick()
+                        End Try
                     End Sub
                 timer.Start()
 

@@ -8,13 +8,22 @@ Module Ui
     ' The user data folder of the tests, so that Settings.ini starts empty.
     Public ReadOnly DataHome As String = IO.Path.Combine(IO.Path.GetTempPath(), "ledps-tests-" & Process.GetCurrentProcess().Id)
 
+    ' What an event handler of the test's thread threw, kept in place of the error dialog.
+    Private handlerFailure As Exception
+
+    Private Sub KeepFailure(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
+        handlerFailure = e.Exception
+    End Sub
+
     ' Runs body on its own STA thread, closes the forms it left open and rethrows its failure.
     Sub Run(ByVal body As Action)
         Dim failure As Exception = Nothing
+        handlerFailure = Nothing
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", DataHome)
         If IO.Directory.Exists(DataHome) Then IO.Directory.Delete(DataHome, True)
         Dim thread As New Thread(
             Sub()
+                AddHandler Application.ThreadException, AddressOf KeepFailure
                 Try
                     ' Gives the thread its message queue, which a timer needs to start.
                     Application.DoEvents()
@@ -26,10 +35,15 @@ Module Ui
                     form.Close()
                 Next
                 gController.Disconnect()
+                RemoveHandler Application.ThreadException, AddressOf KeepFailure
             End Sub)
         thread.SetApartmentState(ApartmentState.STA)
+        thread.IsBackground = True
         thread.Start()
-        thread.Join()
+        If Not thread.Join(TimeSpan.FromSeconds(60)) Then
+            Throw New TimeoutException("Still open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(form) form.GetType().Name & " " & form.Text)))
+        End If
+        If failure Is Nothing Then failure = handlerFailure
         If failure IsNot Nothing Then Throw New Exception(failure.ToString())
     End Sub
 
@@ -75,12 +89,15 @@ Module Ui
                 Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)
                 If dialog Is Nothing Then Return
                 timer.Stop()
-                Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                seen.Add(If(text Is Nothing, dialog.Text, CStr(text.GetValue(dialog))))
-                If handle IsNot Nothing Then handle(dialog)
-                Pump(100)
-                If dialog.Visible Then dialog.Close()
-                timer.Start()
+                Try
+                    Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                    seen.Add(If(text Is Nothing, dialog.Text, CStr(text.GetValue(dialog))))
+                    If handle IsNot Nothing Then handle(dialog)
+                    Pump(100)
+                Finally
+                    If dialog.Visible Then dialog.Close()
+                    timer.Start()
+                End Try
             End Sub
         timer.Start()
         Try
@@ -128,7 +145,7 @@ Class Unit
     Sub Dispose() Implements IDisposable.Dispose
         If Not socat.HasExited Then
             Process.Start("kill", CStr(socat.Id)).WaitForExit()
-            socat.WaitForExit()
+            socat.WaitForExit(10000)
         End If
     End Sub
 End Class
