@@ -178,6 +178,25 @@ Public Class UnitWindowTests
         End Using
     End Sub
 
+    ' Setting... and About... close the unit window when the unit does not answer them.
+    <Fact>
+    Sub DialogsCloseTheUnitWindowWhenTheUnitIsSilent()
+        Using unit1 As New Unit(70, ""), unit2 As New Unit(71, "")
+            Ui.Run(
+                Sub()
+                    Dim unitWindow As FormMain = Open(unit1)
+                    unit1.Dispose()
+                    Ui.Modal(Sub() unitWindow.SettingToolStripMenuItem1.PerformClick())
+                    Assert.True(unitWindow.IsDisposed)
+
+                    unitWindow = Open(unit2)
+                    unit2.Dispose()
+                    Ui.Modal(Sub() unitWindow.AboutToolStripMenuItem1.PerformClick())
+                    Assert.True(unitWindow.IsDisposed)
+                End Sub)
+        End Using
+    End Sub
+
     ' Job 13: Menu > Exit turns the emission off, then disconnects.
     <Fact>
     Sub ExitTurnsTheEmissionOffAndDisconnects()
