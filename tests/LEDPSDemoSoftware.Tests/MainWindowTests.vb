@@ -65,11 +65,8 @@ Public Class MainWindowTests
             Ui.Run(
                 Sub()
                     Dim main As FormMDIConnect = Ui.MainWindow()
-                    Dim items() As ToolStripMenuItem = {main.Ports1ToolStripMenuItem, main.Ports2ToolStripMenuItem, main.Ports3ToolStripMenuItem}
                     For n As Integer = 1 To 3
-                        Ui.Modal(Sub() main.GetPortNumberToolStripMenuItem.PerformClick())
-                        items(n - 1).PerformClick()
-                        Dim titles = main.MdiChildren.Select(Function(child) child.Text).OrderBy(Function(text) text)
+                        Dim titles = Ui.ConnectionWindows(main, n).Select(Function(child) child.Text)
                         Assert.Equal(Enumerable.Range(1, n).Select(Function(i) "COM Connection:" & i), titles)
                         Assert.False(main.ConnectToolStripMenuItem.Enabled)
                     Next
@@ -84,10 +81,9 @@ Public Class MainWindowTests
             Ui.Run(
                 Sub()
                     Dim main As FormMDIConnect = Ui.MainWindow()
-                    Ui.Modal(Sub() main.GetPortNumberToolStripMenuItem.PerformClick())
-                    main.Ports2ToolStripMenuItem.PerformClick()
-                    Dim first As Form = main.MdiChildren(0)
-                    Dim second As Form = main.MdiChildren(1)
+                    Dim windows() As FormConnection = Ui.ConnectionWindows(main, 2)
+                    Dim first As Form = windows(0)
+                    Dim second As Form = windows(1)
 
                     main.HorizontalToolStripMenuItem.PerformClick()
                     Assert.Equal(first.Left, second.Left)
