@@ -55,7 +55,7 @@ Public Class FormMain
             Timer1.Start()
 
         Catch ex As Exception
-            ' FormClosed keeps Abort and reports OK only for a normal close.
+            ' FormClosing keeps Abort and reports OK only for a normal close.
             Me.DialogResult = Windows.Forms.DialogResult.Abort
             Me.Close()
         End Try
@@ -143,7 +143,7 @@ Public Class FormMain
         End If
     End Sub
 
-    Private Sub FormMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub FormMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         ' Stops polling before the port is disconnected below.
         Timer1.Stop()
