@@ -44,9 +44,10 @@ Public Class ClassLEDPS
             thePort.PortName = portName
             thePort.Open()
             ' Queried only after the port is open. Any exception from Open closes the port, and
-            ' the connected flag keeps its previous value.
-            dipsw = GetDipSw()
+            ' the connected flag keeps its previous value. A query that gets no reply clears the
+            ' flag again, so it stays set only when the unit answers.
             flagConnected = True
+            dipsw = GetDipSw()
 
         Catch
             thePort.Close()
@@ -100,8 +101,7 @@ Public Class ClassLEDPS
             backinfo = SendAndReceive("DIPSW?", True)
             result = backinfo
         Catch ex As Exception
-            ' Failures are swallowed, so Connect still proceeds. "2222" is returned in place of a
-            ' reply.
+            ' Failures are swallowed, and "2222" is returned in place of a reply.
             result = "2222"
         End Try
         Return result
