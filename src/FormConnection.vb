@@ -2,9 +2,10 @@ Imports System.IO.Ports
 
 Public Class FormConnection
     ''' <summary>
-    ''' Only a starting value; Load reloads the ini file and overwrites this.
+    ''' The port set by SetPortNo before the form is shown; otherwise Load takes the one saved in
+    ''' the ini file.
     ''' </summary>
-    Private defaultPortNo As String = gIniFile.mComPortNo
+    Private defaultPortNo As String = ""
     Private flagCallProc As Integer = -1
     'Handle Load Event
     Private Sub FormSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -12,7 +13,7 @@ Public Class FormConnection
         ' place.
         gIniFile.SetFilePath(ClassFile.GetUserDataPath())
         gIniFile.LoadParameters()
-        defaultPortNo = gIniFile.mComPortNo
+        If defaultPortNo = "" Then defaultPortNo = gIniFile.mComPortNo
         ComboPortNo.Items.Clear()
         LabelResult.Text = ""
 
@@ -78,7 +79,7 @@ Public Class FormConnection
         Me.Close()
     End Sub
 
-    Public Sub SetPortNo(ByVal portNo As Integer)
+    Public Sub SetPortNo(ByVal portNo As String)
         defaultPortNo = CStr(portNo)
     End Sub
 
