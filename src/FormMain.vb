@@ -135,7 +135,7 @@ Public Class FormMain
                 Else
                     TextBoxIntensity.Text = prevIntensityValue.ToString
                 End If
-            Catch ex As System.InvalidCastException
+            Catch ex As System.Exception When TypeOf ex Is System.InvalidCastException OrElse TypeOf ex Is System.OverflowException
                 TextBoxIntensity.Text = prevIntensityValue.ToString
             Catch
                 Me.Close()
