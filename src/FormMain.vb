@@ -241,7 +241,9 @@ Public Class FormMain
 
         Catch
             ' While the port is still open, a failed poll is ignored and retried on the next tick.
-            ' The form closes only once the port has closed.
+            ' The form closes only once the port has closed. A failed emission read leaves the
+            ' emission button sending again.
+            Me.flagCallFunc = True
             If gController.IsOpen Then
             Else
                 Me.Close()
