@@ -80,7 +80,7 @@ Public Class FormConnection
     End Sub
 
     Public Sub SetPortNo(ByVal portNo As String)
-        defaultPortNo = CStr(portNo)
+        defaultPortNo = portNo
     End Sub
 
     Private Sub ClearResult()
