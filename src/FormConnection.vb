@@ -8,7 +8,7 @@ Public Class FormConnection
     Private defaultPortNo As String = ""
     Private flagCallProc As Integer = -1
     'Handle Load Event
-    Private Sub FormSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormConnection_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The path must be set before LoadParameters, or the parameters are read from the wrong
         ' place.
         gIniFile.SetFilePath(ClassFile.GetUserDataPath())
@@ -71,7 +71,7 @@ Public Class FormConnection
         formChild.Text = title + ":" + portNo
         formChild.Show()
         ' Closing raises FormClosed, which saves the parameters.
-        Me.Close()  'Close Setting window
+        Me.Close()  'Close this window
     End Sub
 
     Private Sub ButtonExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExit.Click
