@@ -36,7 +36,7 @@ Public Class FormConnection
         Else
             ' A saved port that is no longer listed leaves SelectedItem as Nothing, so the first
             ' port is picked instead.
-            ComboPortNo.SelectedItem = (defaultPortNo.ToString)
+            ComboPortNo.SelectedItem = defaultPortNo
             If ComboPortNo.SelectedItem <> Nothing Then
                 '=>Auto connect
                 Me.CheckConnect.Checked = True
@@ -95,7 +95,6 @@ Public Class FormConnection
         If (flagCallProc = -1) Then
             If (Me.CheckConnect.Checked = True) Then
                 '===Connect
-                Dim result As Object = False
                 Call ClearResult()
                 ' Load always leaves a port selected before Checked can become True.
                 Dim portNo As String = ComboPortNo.SelectedItem.ToString()

@@ -199,8 +199,8 @@ Public Class FormMain
                 ' With a first character of "1", the controls are enabled. With a second "1" as
                 ' well, only the emission button stays locked, so "11.." locks the button and
                 ' "0..." locks everything.
-                If CStr(curr_dipsw.Chars(0)) = "1" Then '5*
-                    If CStr(curr_dipsw.Chars(1)) = "1" Then '7*FM 
+                If curr_dipsw.Chars(0) = "1" Then '5*
+                    If curr_dipsw.Chars(1) = "1" Then '7*FM 
                         CheckEmission.Enabled = False
                         TrackBarIntensity.Enabled = True
                         TextBoxIntensity.Enabled = True
@@ -217,7 +217,7 @@ Public Class FormMain
 
                 ' Here the emission state is read back from the unit instead of being set from
                 ' this form.
-                If CStr(curr_dipsw.Chars(1)) = "1" Then '7*FM 
+                If curr_dipsw.Chars(1) = "1" Then '7*FM 
                     Me.flagCallFunc = False
 
                     Select Case gController.GetEmission

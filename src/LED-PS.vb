@@ -399,7 +399,7 @@ Public Class ClassParams
 
         fileName = mFilePath + "\" + kFileName
 
-        PrivateProfile.WritePrivateProfileString(kSectionName, kPortNoName, mComPortNo.ToString, fileName)
+        PrivateProfile.WritePrivateProfileString(kSectionName, kPortNoName, mComPortNo, fileName)
 
 
     End Sub
