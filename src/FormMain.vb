@@ -64,11 +64,11 @@ Public Class FormMain
     Private Sub CheckEmission_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckEmission.CheckedChanged
         Try
             If CheckEmission.Checked Then
-                If flagCallFunc Then gController.SetEmission(1)
+                If flagCallFunc Then gController.SetEmission(fEmissionEnum.On)
                 PictureEmission.Image = My.Resources.big_led_grn
                 CheckEmission.Text = "OFF"
             Else
-                If flagCallFunc Then gController.SetEmission(0)
+                If flagCallFunc Then gController.SetEmission(fEmissionEnum.Off)
                 PictureEmission.Image = Nothing
                 CheckEmission.Text = "ON"
             End If
@@ -153,7 +153,7 @@ Public Class FormMain
 
         ' A failed emission-off is ignored so Disconnect still runs.
         Try
-            gController.SetEmission(0)
+            gController.SetEmission(fEmissionEnum.Off)
         Catch
         End Try
         gController.Disconnect()

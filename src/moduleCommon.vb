@@ -3,7 +3,7 @@ Module moduleCommon
     Public gController As New ClassLEDPS
     Public gIniFile As New ClassParams
 
-    ' The unit's emission state as GetEmission returns it.
+    ' The unit's emission state, as SetEmission takes it and GetEmission returns it.
     Public Enum fEmissionEnum
         Off = 0
         [On] = 1
