@@ -1,7 +1,7 @@
 Imports System.IO.Ports
 
 Public Class ConnectionTests
-    ' Job 4: Connect shows OK and the DIP switches, another port releases Connect, a port that
+    ' Connect shows OK and the DIP switches, another port releases Connect, a port that
     ' does not open shows NG, and Exit disconnects and closes the window.
     <Fact>
     Sub ConnectShowsTheSwitchesAndExitDisconnects()
@@ -38,7 +38,7 @@ Public Class ConnectionTests
         IO.File.Delete("/dev/ttyUSB79")
     End Sub
 
-    ' Job 5: the port of a closed connection window is selected and connected again by the next.
+    ' The port of a closed connection window is selected and connected again by the next.
     <Fact>
     Sub NextConnectionWindowReconnectsToTheSavedPort()
         Using unit1 As New Unit(70, ""), unit2 As New Unit(71, "")

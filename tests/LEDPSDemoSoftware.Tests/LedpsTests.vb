@@ -1,4 +1,4 @@
-' The rules of ClassLEDPS that the unit jobs rest on, against stand-in units.
+' The rules of ClassLEDPS that the unit window rests on, against stand-in units.
 Public Class LedpsTests
     <Fact>
     Sub LedTypeCodesMapToCurrents()

@@ -1,7 +1,7 @@
 Imports System.IO.Ports
 
 Public Class MainWindowTests
-    ' Jobs 1 and 16: the program starts with its main window, and Menu > Exit... ends it.
+    ' The program starts with its main window, and Menu > Exit... ends it.
     <Fact>
     Sub StartShowsTheMainWindowAndExitEndsTheProgram()
         Ui.Run(
@@ -34,7 +34,7 @@ Public Class MainWindowTests
             End Sub)
     End Sub
 
-    ' Job 2: Get Port Number says how many ports there are, turns on the items that fit and
+    ' Get Port Number says how many ports there are, turns on the items that fit and
     ' closes the child windows.
     <Fact>
     Sub GetPortNumberCountsThePortsAndClosesTheChildWindows()
@@ -57,7 +57,7 @@ Public Class MainWindowTests
         End Using
     End Sub
 
-    ' Job 3: Connect > 1, 2 or 3 Port(s)... opens that many numbered connection windows and turns
+    ' Connect > 1, 2 or 3 Port(s)... opens that many numbered connection windows and turns
     ' Connect off.
     <Fact>
     Sub ConnectItemsOpenThatManyConnectionWindows()
@@ -74,7 +74,7 @@ Public Class MainWindowTests
         End Using
     End Sub
 
-    ' Job 15: Window > Cascade, Horizontal and Vertical arrange the child windows.
+    ' Window > Cascade, Horizontal and Vertical arrange the child windows.
     <Fact>
     Sub WindowItemsArrangeTheChildWindows()
         Using unit1 As New Unit(70, ""), unit2 As New Unit(71, "")
@@ -98,7 +98,7 @@ Public Class MainWindowTests
         End Using
     End Sub
 
-    ' Job 12, without a unit: About... shows the program's name and version and no unit.
+    ' Without a unit, About... shows the program's name and version and no unit.
     <Fact>
     Sub AboutInTheMainWindowShowsTheProgramVersion()
         Ui.Run(

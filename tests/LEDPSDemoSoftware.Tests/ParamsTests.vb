@@ -1,5 +1,5 @@
 Public Class ParamsTests
-    ' Job 5: the port that SaveParameters writes to Settings.ini is read back by LoadParameters,
+    ' The port that SaveParameters writes to Settings.ini is read back by LoadParameters,
     ' the default when there is no file.
     <Fact>
     Sub SavedPortIsReadBackFromTheSettingsFile()

@@ -5,7 +5,7 @@ Public Class UnitWindowTests
         Return Ui.OpenUnit(main, Ui.ConnectionWindows(main, 1)(0), unit.Port)
     End Function
 
-    ' Job 6: OK opens the unit window with the product and port in its title, the LED type, the
+    ' OK opens the unit window with the product and port in its title, the LED type, the
     ' port and the unit's intensity.
     <Fact>
     Sub OkOpensTheUnitWindow()
@@ -27,7 +27,7 @@ Public Class UnitWindowTests
         End Using
     End Sub
 
-    ' Job 7: the emission button turns the unit's emission on with the LED picture, and off.
+    ' The emission button turns the unit's emission on with the LED picture, and off.
     <Fact>
     Sub EmissionButtonTurnsTheUnitOnAndOff()
         Using unit As New Unit(70, "")
@@ -45,7 +45,7 @@ Public Class UnitWindowTests
         End Using
     End Sub
 
-    ' Job 8: moving the slider sends its level and shows it in the box.
+    ' Moving the slider sends its level and shows it in the box.
     <Fact>
     Sub SliderSendsTheLevel()
         Using unit As New Unit(70, "")
@@ -60,7 +60,7 @@ Public Class UnitWindowTests
         End Using
     End Sub
 
-    ' Job 9: a level typed in the box and Enter moves the slider and sends it; text out of range
+    ' A level typed in the box and Enter moves the slider and sends it; text out of range
     ' or not a number goes back to the last level.
     <Fact>
     Sub IntensityBoxSendsTheLevelOnEnter()
@@ -85,7 +85,7 @@ Public Class UnitWindowTests
         End Using
     End Sub
 
-    ' Job 10: polling locks the controls for PANEL and frees them for USB; EXTIN locks the
+    ' Polling locks the controls for PANEL and frees them for USB; EXTIN locks the
     ' emission button and mirrors the unit's emission on it; a silent unit closes the window.
     <Fact>
     Sub PollingFollowsTheSwitchesAndTheUnit()
@@ -121,7 +121,7 @@ Public Class UnitWindowTests
         End Using
     End Sub
 
-    ' Job 11: Menu > Setting... reads the unit's times each time it opens, writes them with OK
+    ' Menu > Setting... reads the unit's times each time it opens, writes them with OK
     ' and leaves them with Cancel.
     <Fact>
     Sub SettingDialogReadsAndWritesTheTimes()
@@ -156,7 +156,7 @@ Public Class UnitWindowTests
         End Using
     End Sub
 
-    ' Job 12, with a unit: About... in the unit window shows the unit's product, version and
+    ' With a unit, About... in the unit window shows the unit's product, version and
     ' serial number.
     <Fact>
     Sub AboutInTheUnitWindowShowsTheUnit()
@@ -197,7 +197,7 @@ Public Class UnitWindowTests
         End Using
     End Sub
 
-    ' Job 13: Menu > Exit turns the emission off, then disconnects.
+    ' Menu > Exit turns the emission off, then disconnects.
     <Fact>
     Sub ExitTurnsTheEmissionOffAndDisconnects()
         Using unit As New Unit(70, "")
@@ -214,7 +214,7 @@ Public Class UnitWindowTests
         End Using
     End Sub
 
-    ' Job 14: with two unit windows, activating one reconnects the controller to its port.
+    ' With two unit windows, activating one reconnects the controller to its port.
     <Fact>
     Sub ActivatingAUnitWindowReconnectsToItsPort()
         Using unit1 As New Unit(70, "1000"), unit2 As New Unit(71, "1100")
